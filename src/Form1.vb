@@ -43,8 +43,8 @@ Public Class Form1
         Me.Panel1.Left = (Me.Width - Me.Panel1.Width) / 2
         Me.Panel1.Top = 0
         Me.ProgressBar1.Left = Me.Width - Me.ProgressBar1.Width - 3
-        AddContextmenu()
         initSprache()
+        AddContextmenu()
         Me.Show()
         Me.Refresh()
         ' The image list is assigned first and the indices are set again afterwards.
@@ -1079,7 +1079,7 @@ Public Class Form1
             test = Name
         Next
         mouse(0)
-        Tag = Day(DateAdd(DateInterval.Day, -1, DateSerial(Year(Now), Month(Now) + 1, 1)))
+        Tag = Microsoft.VisualBasic.Day(DateAdd(DateInterval.Day, -1, DateSerial(Year(Now), Month(Now) + 1, 1)))
         test1 = FormatDateTime(DateSerial(Year(Now), Month(Now), 1), DateFormat.ShortDate)
         test2 = FormatDateTime(DateSerial(Year(Now), Month(Now), CInt(Tag)), DateFormat.ShortDate)
         mat.Dispose()
