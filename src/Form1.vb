@@ -817,6 +817,7 @@ Public Class Form1
             listarray = ListView1
         End If
         ' Needs a selected row. SelectedIndices(0) is the first selected row's index in the list.
+        If listarray.SelectedIndices.Count = 0 Then Exit Sub
         Dim index As Object = listarray.SelectedIndices(0)
         Dim pid As Object = listarray.Items(index).SubItems(1).Text
         Dim myOutlookApp As New OutlookApplication()
@@ -845,6 +846,10 @@ Public Class Form1
         Dim myOutlookApp As New OutlookApplication()
         If Me.ListView1.Visible = True Then
             listarray = ListView1
+        End If
+        If listarray.SelectedIndices.Count = 0 Then
+            myOutlookApp.Dispose()
+            Exit Sub
         End If
         Dim index As Object = listarray.SelectedIndices(0)
         Dim pid As Object = listarray.Items(index).SubItems(1).Text

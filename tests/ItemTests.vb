@@ -46,6 +46,18 @@ Public Class ItemTests
     End Sub
 
     <Fact>
+    Public Sub OpenAndDeleteDoNothingWithoutASelectedRow()
+        Open()
+        f.Button2.PerformClick()
+        Dim seen = Answer("Yes", Sub()
+                                     ContextMenu(1).PerformClick()
+                                     ContextMenu(2).PerformClick()
+                                 End Sub)
+        Assert.Empty(seen)
+        Assert.Equal(4, f.ListView1.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub SendQueuesCheckedItemsInTheInfraredFolder()
         Open()
         f.Button9.PerformClick()
