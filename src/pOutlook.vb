@@ -10,10 +10,11 @@ Module pOutlook
         Else
             name = "New..."
         End If
-        ' Times are built as text from today's short date plus a fixed clock time. They become
-        ' dates only when assigned, so the short date must parse back in the device culture.
-        time1 = FormatDateTime(Now, vbShortDate) & " 08:00:00 AM"
-        time2 = FormatDateTime(Now, vbShortDate) & " 04:00:00 PM"
+        ' Times are built as text from today's short date plus a fixed 24-hour clock time, which
+        ' needs no AM/PM designator. They become dates only when assigned, so the short date must
+        ' parse back in the device culture.
+        time1 = FormatDateTime(Now, vbShortDate) & " 08:00:00"
+        time2 = FormatDateTime(Now, vbShortDate) & " 16:00:00"
 
         Dim poa As New OutlookApplication()
         ' Only 1 (appointment), 3 (task) and 2, 4 or 5 (contact) add an item. Any other value adds
@@ -37,6 +38,7 @@ Module pOutlook
                 newContact.Save()
                 newContact.Display()
                 newContact.Dispose()
+                poa.Dispose()
                 newContact = Nothing
                 poa = Nothing
             Case 3
@@ -47,6 +49,7 @@ Module pOutlook
                 App.Save()
                 App.Display()
                 App.Dispose()
+                poa.Dispose()
                 App = Nothing
                 poa = Nothing
         End Select
