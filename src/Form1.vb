@@ -270,7 +270,7 @@ Public Class Form1
             End If
         Next
         labelcheck(PMapoint.Count)
-        CType(item, OutlookItem).Dispose()
+        CType(newap, OutlookItem).Dispose()
         PMapoint.Dispose()
         poapp.Dispose()
         If cat = "" Or cat = "*.*" Then
@@ -460,7 +460,7 @@ Public Class Form1
                         ListView1.Items(j + 1).Checked = True
                     End If
                     Dim i1 As Object
-                    i1 = (j * 100) / ListView1.Items.Count - 2
+                    i1 = (j * 100) / (ListView1.Items.Count - 2)
                     rest = i1 Mod 1
                     If rest = 0 Then
                         Me.ProgressBar1.Value = i1
@@ -469,6 +469,8 @@ Public Class Form1
             Case "~"
                 ' Contact rows carry no date, so "~" does nothing in that view.
                 If mIndex = 2 Then
+                    Power = True
+                    mouse(0)
                     Exit Sub
                 Else
                     Dim long1 As Integer
@@ -486,7 +488,7 @@ Public Class Form1
                             ListView1.Items(long1).Checked = True
                         End If
                         Dim i3 As Object
-                        i3 = ((long1 * 100) / ListView1.Items.Count - 1)
+                        i3 = ((long1 * 100) / (ListView1.Items.Count - 1))
                         rest = i3 Mod 1
                         If rest = 0 Then
                             Me.ProgressBar1.Value = i3
@@ -863,6 +865,7 @@ Public Class Form1
             mDel = MsgBox("Would you like delete the entry: " & s & "?", CInt(36), "Delete...")
         End If
         If mDel = CInt(7) Then
+            myOutlookApp.Dispose()
             Exit Sub
         Else
             Select Case mIndex
