@@ -179,7 +179,7 @@ Public Class Form1
         Me.ListView1.Visible = True
         Me.ListView1.Focus()
         Me.Refresh()
-        Dim i, j, DB3, patt, VName As Object
+        Dim i, j, DB3 As Object
         Dim pocontact As New OutlookApplication()
         Dim birthcol As OutlookItemCollection = pocontact.Contacts.Items
         birthcol.Sort("[FileAs]", False)
@@ -296,8 +296,8 @@ Public Class Form1
         Me.ListView1.Visible = True
         Me.ListView1.Focus()
         Me.Refresh()
-        Dim Datum, Uhrzeit, pat, MName, DB1, j As Object
-        Dim DB2, DB3, MVal1, MVal2, FVal1 As Object
+        Dim Datum, Uhrzeit, pat, MName, DB1 As Object
+        Dim DB3, MVal1, MVal2, FVal1 As Object
         Dim pocontact As New OutlookApplication()
         Dim birthcol As OutlookItemCollection = pocontact.Contacts.Items
         birthcol.Sort("[FileAs]", False)
@@ -307,7 +307,7 @@ Public Class Form1
         DB3 = 0
         MVal1 = 0
         Dim item As Contact
-        Dim citem As ListViewItem, strMarker As Object
+        Dim citem As ListViewItem
         For Each item In birthcol
             MName = item.FileAs
             Datum = ""
@@ -423,8 +423,7 @@ Public Class Form1
     Sub suchen()
         On Error Resume Next
         Dim index As Integer
-        Dim lIndex As Object
-        Dim Name1, Name2, kat
+        Dim Name1, Name2
         Dim counter As Object
         Dim Daten1, TimeDiff
         Dim rest As Object
@@ -451,10 +450,8 @@ Public Class Form1
                 For j = 0 To ListView1.Items.Count - 2
                     Name1 = ""
                     Name2 = ""
-                    kat = ""
                     Name1 = LCase(ListView1.Items(j).Text)
                     Name2 = LCase(ListView1.Items(j + 1).Text)
-                    lIndex = ListView1.Items(j + 1).SubItems(1).Text
                     If Name1 = Name2 Then
                         counter = counter + 1
                         ListView1.Items(j + 1).Checked = True
@@ -476,7 +473,6 @@ Public Class Form1
                     Dim long1 As Integer
                     For long1 = 0 To ListView1.Items.Count - 1
                         Name1 = LCase(ListView1.Items(long1).Text)
-                        lIndex = ListView1.Items(long1).SubItems(1).Text
                         Daten1 = ListView1.Items(long1).SubItems(2).Text
                         If mIndex = 1 Then index = ListView1.Items(long1).SubItems(3).Text
                         ' Task rows have no recurrence column, so only the date decides.
@@ -499,7 +495,6 @@ Public Class Form1
                 Dim aus, i2 As Object
                 For aus = 0 To ListView1.Items.Count - 1
                     Name1 = LCase(ListView1.Items(aus).Text)
-                    lIndex = ListView1.Items(aus).SubItems(1).Text
                     ' InStr returns the 1-based position of the match, or 0 when the text does not
                     ' occur.
                     i2 = InStr(1, Name1, suchstr)
@@ -646,7 +641,7 @@ Public Class Form1
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         mouse(11)
-        Dim index As Object, searchV1, searchV2, searchV3, searchV4, aus As Object
+        Dim index As Object, searchV1, searchV3, searchV4, aus As Object
         Dim listarray As ListView
         Dim myOutlookApp As New OutlookApplication()
         If Me.ListView1.Visible = True Then
@@ -1007,7 +1002,6 @@ Public Class Form1
     Public Sub readcat3()
         On Error Resume Next
         mouse(11)
-        Dim i, testcat As Object
         Dim oldcat As String
         Dim Appointment As Appointment, Contact As Contact, Task As Task
         Dim pmcollection As OutlookItemCollection
@@ -1027,7 +1021,7 @@ Public Class Form1
         ' The array gets Count + 1 slots and is filled from index 1, so slot 0 stays Nothing.
         ' Array.Sort puts Nothing before every string, which leaves the categories sorted in slots
         ' 1 to ncat for the loop below.
-        Dim catArray(pmcollection.Count), test, z, stest, i4, ncat, a As Object
+        Dim catArray(pmcollection.Count), test, z, ncat, a As Object
         ncat = 0
         Select Case mIndex
             Case 1
@@ -1035,21 +1029,18 @@ Public Class Form1
                     a = Appointment.Categories
                     ncat = ncat + 1
                     catArray(ncat) = a
-                    oldcat = a
                 Next
             Case 2, 4, 5
                 For Each Contact In pmcollection
                     a = Contact.Categories
                     ncat = ncat + 1
                     catArray(ncat) = a
-                    oldcat = a
                 Next
             Case 3
                 For Each Task In pmcollection
                     a = Task.Categories
                     ncat = ncat + 1
                     catArray(ncat) = a
-                    oldcat = a
                 Next
         End Select
         Array.Sort(catArray)
@@ -1079,7 +1070,7 @@ Public Class Form1
 
     Public Sub readCat2()
         Dim mat As New OutlookApplication()
-        Dim test As String, test1, test2, WS As String, Tag As Long
+        Dim test As String, test1, test2 As String, Tag As Long
         mouse(11)
         Dim x As Array = mat.Categories
         Dim Name As String
