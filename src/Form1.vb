@@ -151,7 +151,7 @@ Public Class Form1
             End If
         Next
         labelcheck(mdi.Count)
-        CType(item, OutlookItem).Dispose()
+        item.Dispose()
         mdi.Dispose()
         poapp.Dispose()
         Me.ListView1.Visible = True
@@ -207,7 +207,7 @@ Public Class Form1
             End If
         Next
         labelcheck(birthcol.Count)
-        CType(item, OutlookItem).Dispose()
+        item.Dispose()
         birthcol.Dispose()
         pocontact.Dispose()
         If cat = "" Or cat = "*.*" Then
@@ -270,7 +270,7 @@ Public Class Form1
             End If
         Next
         labelcheck(PMapoint.Count)
-        CType(newap, OutlookItem).Dispose()
+        newap.Dispose()
         PMapoint.Dispose()
         poapp.Dispose()
         If cat = "" Or cat = "*.*" Then
@@ -346,7 +346,7 @@ Public Class Form1
         ' The label shows the number of address rows, not the number of contacts. Progress is
         ' still counted per contact.
         labelcheck(MVal1)
-        CType(item, OutlookItem).Dispose()
+        item.Dispose()
         birthcol.Dispose()
         pocontact.Dispose()
         If cat = "" Or cat = "*.*" Then
@@ -408,7 +408,7 @@ Public Class Form1
         Next
         ' Counts only the contacts listed, not all contacts read.
         labelcheck(DB3)
-        CType(item, OutlookItem).Dispose()
+        item.Dispose()
         birthcol.Dispose()
         pocontact.Dispose()
         If cat = "" Or cat = "*.*" Then
@@ -657,12 +657,12 @@ Public Class Form1
         Else
             If mIndex = 1 Then
                 If Sprache = 0 Then
-                    searchV4 = MsgBox("Wollen Sie alle markierten " & searchV3 & " Kalendereinträge in der aktuellen Ansicht löschen?", CInt(36), "Löschen...")
+                    searchV4 = MsgBox("Wollen Sie alle markierten " & searchV3 & " Kalendereinträge in der aktuellen Ansicht löschen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Löschen...")
                 End If
                 If Sprache = 1 Then
-                    searchV4 = MsgBox("Would you like delete all checked " & searchV3 & " Appointments in the view?", CInt(36), "Delete...")
+                    searchV4 = MsgBox("Would you like delete all checked " & searchV3 & " Appointments in the view?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete...")
                 End If
-                If searchV4 = CInt(7) Then
+                If searchV4 = MsgBoxResult.No Then
                     mouse(0)
                     Exit Sub
                 End If
@@ -677,12 +677,12 @@ Public Class Form1
             End If
             If mIndex = 2 Or mIndex = 4 Or mIndex = 5 Then
                 If Sprache = 0 Then
-                    searchV4 = MsgBox("Wollen Sie alle markierten " & searchV3 & " Kontakteinträge in der aktuellen Ansicht löschen?", CInt(36), "Löschen...")
+                    searchV4 = MsgBox("Wollen Sie alle markierten " & searchV3 & " Kontakteinträge in der aktuellen Ansicht löschen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Löschen...")
                 End If
                 If Sprache = 1 Then
-                    searchV4 = MsgBox("Would you like delete all checked " & searchV3 & " contacts in this view?", CInt(36), "Delete...")
+                    searchV4 = MsgBox("Would you like delete all checked " & searchV3 & " contacts in this view?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete...")
                 End If
-                If searchV4 = CInt(7) Then
+                If searchV4 = MsgBoxResult.No Then
                     mouse(0)
                     Exit Sub
                 End If
@@ -705,12 +705,12 @@ Public Class Form1
             End If
             If mIndex = 3 Then
                 If Sprache = 0 Then
-                    searchV4 = MsgBox("Wollen Sie alle markierten " & searchV3 & " Aufgaben in der aktuellen Ansicht löschen?", CInt(36), "Löschen...")
+                    searchV4 = MsgBox("Wollen Sie alle markierten " & searchV3 & " Aufgaben in der aktuellen Ansicht löschen?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Löschen...")
                 End If
                 If Sprache = 1 Then
-                    searchV4 = MsgBox("Would you like delete all checked " & searchV3 & " Tasks in this view?", CInt(36), "Delete...")
+                    searchV4 = MsgBox("Would you like delete all checked " & searchV3 & " Tasks in this view?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete...")
                 End If
-                If searchV4 = CInt(7) Then
+                If searchV4 = MsgBoxResult.No Then
                     mouse(0)
                     Exit Sub
                 End If
@@ -853,13 +853,12 @@ Public Class Form1
         Dim s As Object = listarray.Items(index).Text
         Dim mDel As Object
         If Sprache = 0 Then
-            ' Style 36 is Yes/No buttons with a question icon. A return value of 7 means No.
-            mDel = MsgBox("Wollen Sie diesen Eintrag löschen? " & s, CInt(36), "Löschen...")
+            mDel = MsgBox("Wollen Sie diesen Eintrag löschen? " & s, MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Löschen...")
         End If
         If Sprache = 1 Then
-            mDel = MsgBox("Would you like delete the entry: " & s & "?", CInt(36), "Delete...")
+            mDel = MsgBox("Would you like delete the entry: " & s & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete...")
         End If
-        If mDel = CInt(7) Then
+        If mDel = MsgBoxResult.No Then
             myOutlookApp.Dispose()
             Exit Sub
         Else
@@ -993,9 +992,9 @@ Public Class Form1
                 Next i
         End Select
         myFolder.SendToInfrared()
-        CType(myAppointment, OutlookItem).Dispose()
-        CType(myContact, OutlookItem).Dispose()
-        CType(myTask, OutlookItem).Dispose()
+        myAppointment.Dispose()
+        myContact.Dispose()
+        myTask.Dispose()
         myOutlookApp.Dispose()
         myFolder.Dispose()
     End Sub
@@ -1059,9 +1058,9 @@ Public Class Form1
                 oldcat = test
             End If
         Next
-        CType(Appointment, OutlookItem).Dispose()
-        CType(Contact, OutlookItem).Dispose()
-        CType(Task, OutlookItem).Dispose()
+        Appointment.Dispose()
+        Contact.Dispose()
+        Task.Dispose()
         pmcollection.Dispose()
         poapp.Dispose()
         ComboBox1.Text = "*.*"
@@ -1107,10 +1106,10 @@ Public Class Form1
         ' message explains that it is not available.
         If VersionOS() >= 2005 Then
             If Sprache = 0 Then
-                MsgBox("Der Infrarotempfang-Dialog wird ab WM 5.0 nicht mehr unterstützt. Sie können aber IR Signale empfangen.", CType(64, MsgBoxStyle), "Infrarot...")
+                MsgBox("Der Infrarotempfang-Dialog wird ab WM 5.0 nicht mehr unterstützt. Sie können aber IR Signale empfangen.", MsgBoxStyle.Information, "Infrarot...")
             End If
             If Sprache = 1 Then
-                MsgBox("The Infrared receive dialog don't support at WM 5.0, but you can receive IR signals.", CType(64, MsgBoxStyle), "Infrared...")
+                MsgBox("The Infrared receive dialog don't support at WM 5.0, but you can receive IR signals.", MsgBoxStyle.Information, "Infrared...")
             End If
         Else
             Dim myOutlookApp As New OutlookApplication()
