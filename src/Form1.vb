@@ -107,22 +107,22 @@ Public Class Form1
         ListView1.Items.Clear()
         Me.ListView1.Focus()
         Me.Refresh()
-        Dim Datum, Uhrzeit, pat, i, j, patt As Object
+        Dim Datum, Enddatum, rest, i, j, patt As Object
         Dim poapp As New OutlookApplication()
-        Dim mdi As OutlookItemCollection = poapp.Calendar.Items
-        mdi.Sort("[Start]", False)
+        Dim appointments As OutlookItemCollection = poapp.Calendar.Items
+        appointments.Sort("[Start]", False)
         ' An empty category or "*.*" loads everything. Any other value keeps only items whose
         ' category string equals it exactly.
         If cat <> "" And cat <> "*.*" Then
-            mdi = mdi.Restrict("[Categories] = """ & cat & """")
+            appointments = appointments.Restrict("[Categories] = """ & cat & """")
         End If
         i = 0
         Dim item As Appointment
         Dim citem As ListViewItem, strMarker As Object
-        For Each item In mdi
+        For Each item In appointments
             strMarker = item.Subject
             Datum = FormatDateTime(item.Start, DateFormat.ShortDate)
-            Uhrzeit = FormatDateTime(item.End, DateFormat.ShortDate)
+            Enddatum = FormatDateTime(item.End, DateFormat.ShortDate)
             citem = New ListViewItem
             ListView1.Items.Add(citem)
             citem.ImageIndex = 0
@@ -133,7 +133,7 @@ Public Class Form1
             citem.SubItems.Add(item.Oid)
             ' Column 2 holds the end date as a short date string. The "~" search compares it with
             ' today.
-            citem.SubItems.Add(Uhrzeit)
+            citem.SubItems.Add(Enddatum)
             ' "-1" stays in place when the recurrence type cannot be read, because errors resume
             ' at the next line. The "~" search counts a calendar row only when column 3 converts
             ' to -1.
@@ -144,15 +144,15 @@ Public Class Form1
             i = i + 1
             ' Percent done, e.g. item 2 of 8 gives 25. The bar is only set when this is a whole
             ' number, so with 3 items 33.33 and 66.67 are skipped and only 100 is shown.
-            j = ((i * 100) / mdi.Count)
-            pat = j Mod 1
-            If pat = 0 Then
+            j = ((i * 100) / appointments.Count)
+            rest = j Mod 1
+            If rest = 0 Then
                 Me.ProgressBar1.Value = j
             End If
         Next
-        labelcheck(mdi.Count)
+        labelcheck(appointments.Count)
         item.Dispose()
-        mdi.Dispose()
+        appointments.Dispose()
         poapp.Dispose()
         Me.ListView1.Visible = True
         ' The category list is rebuilt only after unfiltered loads, so a filtered view still
@@ -179,17 +179,17 @@ Public Class Form1
         Me.ListView1.Visible = True
         Me.ListView1.Focus()
         Me.Refresh()
-        Dim i, j, DB3 As Object
-        Dim pocontact As New OutlookApplication()
-        Dim birthcol As OutlookItemCollection = pocontact.Contacts.Items
-        birthcol.Sort("[FileAs]", False)
+        Dim i, j, rest As Object
+        Dim poapp As New OutlookApplication()
+        Dim contacts As OutlookItemCollection = poapp.Contacts.Items
+        contacts.Sort("[FileAs]", False)
         If cat <> "" And cat <> "*.*" Then
-            birthcol = birthcol.Restrict("[Categories] = """ & cat & """")
+            contacts = contacts.Restrict("[Categories] = """ & cat & """")
         End If
         i = 0
         Dim item As Contact
         Dim citem As ListViewItem, strMarker As Object
-        For Each item In birthcol
+        For Each item In contacts
             strMarker = item.FileAs
             citem = New ListViewItem
             ListView1.Items.Add(citem)
@@ -200,16 +200,16 @@ Public Class Form1
             citem.SubItems.Add("")
             citem.SubItems.Add(item.Categories)
             i = i + 1
-            j = ((i * 100) / birthcol.Count)
-            DB3 = j Mod 1
-            If DB3 = 0 Then
+            j = ((i * 100) / contacts.Count)
+            rest = j Mod 1
+            If rest = 0 Then
                 Me.ProgressBar1.Value = j
             End If
         Next
-        labelcheck(birthcol.Count)
+        labelcheck(contacts.Count)
         item.Dispose()
-        birthcol.Dispose()
-        pocontact.Dispose()
+        contacts.Dispose()
+        poapp.Dispose()
         If cat = "" Or cat = "*.*" Then
             readcat3()
         End If
@@ -234,44 +234,44 @@ Public Class Form1
         Me.ListView1.Visible = True
         Me.ListView1.Focus()
         Me.Refresh()
-        Dim Datum, Uhrzeit, i, j, patt As Object
+        Dim Datum, Enddatum, i, j, rest As Object
         Dim poapp As New OutlookApplication()
-        Dim PMapoint As OutlookItemCollection = poapp.Tasks.Items
-        PMapoint.Sort("[Subject]", False)
+        Dim tasks As OutlookItemCollection = poapp.Tasks.Items
+        tasks.Sort("[Subject]", False)
         If cat <> "" And cat <> "*.*" Then
-            PMapoint = PMapoint.Restrict("[Categories] = """ & cat & """")
+            tasks = tasks.Restrict("[Categories] = """ & cat & """")
         End If
         i = 0
-        Dim newap As Task
+        Dim item As Task
         Dim PMAitem As ListViewItem, strMarker As Object
-        For Each newap In PMapoint
-            strMarker = newap.Subject
-            Datum = FormatDateTime(newap.StartDate, DateFormat.ShortDate)
-            Uhrzeit = FormatDateTime(newap.DueDate, DateFormat.ShortDate)
+        For Each item In tasks
+            strMarker = item.Subject
+            Datum = FormatDateTime(item.StartDate, DateFormat.ShortDate)
+            Enddatum = FormatDateTime(item.DueDate, DateFormat.ShortDate)
             ' A start date of 01/01/0001, the smallest DateTime, is treated as no date, and both
             ' date fields are left blank.
             If DateDiff(DateInterval.Day, CDate(Datum), CDate("01/01/0001")) = 0 Then
                 Datum = ""
-                Uhrzeit = ""
+                Enddatum = ""
             End If
             PMAitem = New ListViewItem
             ListView1.Items.Add(PMAitem)
             PMAitem.ImageIndex = 2
             PMAitem.Text = Datum & " " & strMarker
-            PMAitem.SubItems.Add(newap.Oid.ToString)
-            PMAitem.SubItems.Add(Uhrzeit)
+            PMAitem.SubItems.Add(item.Oid.ToString)
+            PMAitem.SubItems.Add(Enddatum)
             PMAitem.SubItems.Add("")
-            PMAitem.SubItems.Add(newap.Categories)
+            PMAitem.SubItems.Add(item.Categories)
             i = i + 1
-            j = ((i * 100) / PMapoint.Count)
-            patt = j Mod 1
-            If patt = 0 Then
+            j = ((i * 100) / tasks.Count)
+            rest = j Mod 1
+            If rest = 0 Then
                 Me.ProgressBar1.Value = j
             End If
         Next
-        labelcheck(PMapoint.Count)
-        newap.Dispose()
-        PMapoint.Dispose()
+        labelcheck(tasks.Count)
+        item.Dispose()
+        tasks.Dispose()
         poapp.Dispose()
         If cat = "" Or cat = "*.*" Then
             readcat3()
@@ -296,59 +296,59 @@ Public Class Form1
         Me.ListView1.Visible = True
         Me.ListView1.Focus()
         Me.Refresh()
-        Dim Datum, Uhrzeit, pat, MName, DB1 As Object
-        Dim DB3, MVal1, MVal2, FVal1 As Object
-        Dim pocontact As New OutlookApplication()
-        Dim birthcol As OutlookItemCollection = pocontact.Contacts.Items
-        birthcol.Sort("[FileAs]", False)
+        Dim mail1, mail2, mail3, MName, rest As Object
+        Dim i, nrows, j, address As Object
+        Dim poapp As New OutlookApplication()
+        Dim contacts As OutlookItemCollection = poapp.Contacts.Items
+        contacts.Sort("[FileAs]", False)
         If cat <> "" And cat <> "*.*" Then
-            birthcol = birthcol.Restrict("[Categories] = """ & cat & """")
+            contacts = contacts.Restrict("[Categories] = """ & cat & """")
         End If
-        DB3 = 0
-        MVal1 = 0
+        i = 0
+        nrows = 0
         Dim item As Contact
         Dim citem As ListViewItem
-        For Each item In birthcol
+        For Each item In contacts
             MName = item.FileAs
-            Datum = ""
-            Uhrzeit = ""
-            pat = ""
-            Datum = item.Email1Address
-            Uhrzeit = item.Email2Address
-            pat = item.Email3Address
-            Dim i As Integer
+            mail1 = ""
+            mail2 = ""
+            mail3 = ""
+            mail1 = item.Email1Address
+            mail2 = item.Email2Address
+            mail3 = item.Email3Address
+            Dim n As Integer
             ' Each contact gives one row for each non-empty address. Up to three rows can share
             ' the same Oid and name.
-            For i = 1 To 3
-                FVal1 = ""
-                If i = 1 And Datum <> "" Then FVal1 = Datum
-                If i = 2 And Uhrzeit <> "" Then FVal1 = Uhrzeit
-                If i = 3 And pat <> "" Then FVal1 = pat
-                If FVal1 <> "" Then
+            For n = 1 To 3
+                address = ""
+                If n = 1 And mail1 <> "" Then address = mail1
+                If n = 2 And mail2 <> "" Then address = mail2
+                If n = 3 And mail3 <> "" Then address = mail3
+                If address <> "" Then
                     citem = New ListViewItem
                     ListView1.Items.Add(citem)
                     citem.ImageIndex = 4
-                    citem.Text = FVal1 & " [" & MName & "]"
+                    citem.Text = address & " [" & MName & "]"
                     citem.SubItems.Add(item.Oid)
                     citem.SubItems.Add("")
                     citem.SubItems.Add("")
                     citem.SubItems.Add(item.Categories)
-                    MVal1 = MVal1 + 1
+                    nrows = nrows + 1
                 End If
-            Next i
-            DB3 = DB3 + 1
-            MVal2 = ((DB3 * 100) / birthcol.Count)
-            DB1 = MVal2 Mod 1
-            If DB1 = 0 Then
-                Me.ProgressBar1.Value = MVal2
+            Next n
+            i = i + 1
+            j = ((i * 100) / contacts.Count)
+            rest = j Mod 1
+            If rest = 0 Then
+                Me.ProgressBar1.Value = j
             End If
         Next
         ' The label shows the number of address rows, not the number of contacts. Progress is
         ' still counted per contact.
-        labelcheck(MVal1)
+        labelcheck(nrows)
         item.Dispose()
-        birthcol.Dispose()
-        pocontact.Dispose()
+        contacts.Dispose()
+        poapp.Dispose()
         If cat = "" Or cat = "*.*" Then
             readcat3()
         End If
@@ -369,16 +369,16 @@ Public Class Form1
         Me.ListView1.Visible = True
         Me.ListView1.Focus()
         Me.Refresh()
-        Dim Datum, a, j, BDay As Object
-        Dim DB2, DB3 As Object
-        Dim pocontact As New OutlookApplication()
-        Dim birthcol As OutlookItemCollection = pocontact.Contacts.Items
+        Dim Datum, jahr, rest, j As Object
+        Dim i, nrows As Object
+        Dim poapp As New OutlookApplication()
+        Dim birthcol As OutlookItemCollection = poapp.Contacts.Items
         birthcol.Sort("[FileAs]", False)
         If cat <> "" And cat <> "*.*" Then
             birthcol = birthcol.Restrict("[Categories] = """ & cat & """")
         End If
-        DB2 = 0
-        DB3 = 0
+        i = 0
+        nrows = 0
         Dim item As Contact
         Dim citem As ListViewItem, strMarker As Object
         For Each item In birthcol
@@ -386,8 +386,8 @@ Public Class Form1
             Datum = FormatDateTime(item.Birthday, DateFormat.ShortDate)
             ' A birthday in year 1, the DateTime minimum, is treated as not set and the contact is
             ' left out.
-            a = Year(CDate(Datum))
-            If IsDate(Datum) And a <> 1 Then
+            jahr = Year(CDate(Datum))
+            If IsDate(Datum) And jahr <> 1 Then
                 Datum = FormatDateTime(CDate(Datum), DateFormat.ShortDate)
                 citem = New ListViewItem
                 ListView1.Items.Add(citem)
@@ -397,20 +397,20 @@ Public Class Form1
                 citem.SubItems.Add("")
                 citem.SubItems.Add("")
                 citem.SubItems.Add(item.Categories)
-                DB3 = DB3 + 1
+                nrows = nrows + 1
             End If
-            DB2 = DB2 + 1
-            BDay = ((DB2 * 100) / birthcol.Count)
-            j = BDay Mod 1
-            If j = 0 Then
-                Me.ProgressBar1.Value = BDay
+            i = i + 1
+            j = ((i * 100) / birthcol.Count)
+            rest = j Mod 1
+            If rest = 0 Then
+                Me.ProgressBar1.Value = j
             End If
         Next
         ' Counts only the contacts listed, not all contacts read.
-        labelcheck(DB3)
+        labelcheck(nrows)
         item.Dispose()
         birthcol.Dispose()
-        pocontact.Dispose()
+        poapp.Dispose()
         If cat = "" Or cat = "*.*" Then
             readcat3()
         End If
