@@ -42,15 +42,15 @@ Module pOutlook
                 newContact = Nothing
                 poa = Nothing
             Case 3
-                Dim App As Task = DirectCast(poa.Tasks.Items.Add(), Task)
-                App.Subject = name
-                App.StartDate = time1
-                App.DueDate = time2
-                App.Save()
-                App.Display()
-                App.Dispose()
+                Dim newTask As Task = DirectCast(poa.Tasks.Items.Add(), Task)
+                newTask.Subject = name
+                newTask.StartDate = time1
+                newTask.DueDate = time2
+                newTask.Save()
+                newTask.Display()
+                newTask.Dispose()
                 poa.Dispose()
-                App = Nothing
+                newTask = Nothing
                 poa = Nothing
         End Select
 
